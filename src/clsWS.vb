@@ -183,8 +183,7 @@ Public Class clsWS
             If strData.Length > 0 Then
                 strHash = Mid(strData, 1, 32)
                 strStaticData = Mid(strData, 33)
-                ' On a hash mismatch the array keeps its previous contents and no offline text is
-                ' set.
+                ' On a hash mismatch this falls through to the offline text below.
                 If strHash = bytGetHash(strStaticData) Then
                     strLine = Split(strStaticData, strDelimiter)
                     intRows = CInt(strLine(0))
@@ -211,14 +210,13 @@ Public Class clsWS
                         Next
                     Next
                     blnResult = True
-                    ' This skips the Else branch and goes straight to the Return.
+                    ' This skips the offline text and goes straight to the Return.
                     Exit Try
                 End If
-            Else
-                ' The webservice is unavailable offline
-                objWebSiteTopics(0).Description = "Articles not available when offline."
-                objWebSiteTopics(0).URL = Sb_WS
             End If
+            ' The webservice is unavailable offline
+            objWebSiteTopics(0).Description = "Articles not available when offline."
+            objWebSiteTopics(0).URL = Sb_WS
         Catch ex As Exception
             ' The empty URL makes ProcStart log an error if this entry is chosen.
             objWebSiteTopics(0).Description = "Articles not available when offline."

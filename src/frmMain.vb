@@ -156,7 +156,7 @@ Partial Public Class frmMain
     Private ReadOnly strUSWeightUnits As String = "(lbs)"
     Private ReadOnly strUSLiquidUnits As String = "(oz)"
     Private ReadOnly strMetricLengthUnits As String = "(cm)"
-    Private ReadOnly strMetricWeightUnits As String = "(km)"
+    Private ReadOnly strMetricWeightUnits As String = "(kg)"
     Private ReadOnly strMetricLiquidUnits As String = "(lit)"
     '
     Private Const CLICK_HELP As String = "Click for help"
@@ -230,6 +230,7 @@ Partial Public Class frmMain
     ' activity cursor
     Private objCC As Cursor
     Private bMouseDown As Boolean
+    Private a As Boolean
     Private pntMousePosition As Point
     'web
     Private startInfo As New System.Diagnostics.ProcessStartInfo("IExplore.exe")

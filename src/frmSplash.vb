@@ -21,9 +21,9 @@ Public Class frmSplash
     ''' construction fail.
     ''' </summary>
     Private objNameBMP As System.Drawing.Bitmap = New System.Drawing.Bitmap( _
-                   System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream("SB.Name3B.bmp"))
+                   System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream("CALDATO.Name3B.bmp"))
     Private objAboutBMP As System.Drawing.Bitmap = New System.Drawing.Bitmap( _
-                   System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream("SB.About4B.bmp"))
+                   System.Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream("CALDATO.About4B.bmp"))
 
     ''' <summary>
     ''' Minimum time on screen, in milliseconds. A Short caps it at 32767.

@@ -8,30 +8,6 @@ Partial Module modTypes
 		VALEMPTY
 	End Enum
 
-	''' <summary>
-	''' In values convert user input into stored pounds and inches. Out values convert stored
-	''' figures back for display, matching the clsSB setters and getters.
-	''' </summary>
-	Public Enum UnitType
-		[InLength]
-		[InWeight]
-		[InVolume]
-		[InLiquid]
-		[OutLength]
-		[OutWeight]
-		[OutVolume]
-		[OutLiquid]
-	End Enum
-
-	''' <summary>
-	''' Pairs display text with one activity factor, a multiplier of basal energy expenditure, as
-	''' filled by clsSB.GetData.
-	''' </summary>
-	Public Structure ActivityLevelStructure
-		Public Description As String
-		Public Value As Single
-	End Structure
-
 	Public Structure SBIndividualFoodListData
 		Public Description As String
 		Public ServingSize As String

@@ -1,6 +1,6 @@
 Option Explicit On 
 
-Module modTypes
+Partial Module modTypes
 
     Friend ReadOnly MIN_DATE
     Friend strVersion As String

@@ -14,13 +14,13 @@ Module modUtil
             BeginProc(strProcName)
 
             strGetWinTempDir = Environment.GetEnvironmentVariable("TEMP")
-            If strGetWinTempDir.Length = 0 Then
+            If String.IsNullOrEmpty(strGetWinTempDir) Then
                 strGetWinTempDir = Environment.GetEnvironmentVariable("TMP")
             End If
-            If strGetWinTempDir.Length = 0 Then
+            If String.IsNullOrEmpty(strGetWinTempDir) Then
                 strGetWinTempDir = Environment.GetEnvironmentVariable("TMPDIR")
             End If
-            If strGetWinTempDir.Length = 0 Then
+            If String.IsNullOrEmpty(strGetWinTempDir) Then
                 strGetWinTempDir = "C:\"
             End If
 
