@@ -24,6 +24,13 @@ Public Class FormTests
         Assert.Equal({strBMI, strBEE, strTDEE, strDCT}, {frm.lblBMIOut.Text, frm.lblBEEOut.Text, frm.lblTDEEOut.Text, frm.lblDCTOut.Text})
     End Sub
 
+    ''' <summary>
+    ''' Small, medium and large frame, min and max.
+    ''' </summary>
+    Private Function strFrameWeights() As String()
+        Return {frm.lblSmMinOut.Text, frm.lblSmMaxOut.Text, frm.lblMeMinOut.Text, frm.lblMeMaxOut.Text, frm.lblLaMinOut.Text, frm.lblLaMaxOut.Text}
+    End Function
+
     <Fact>
     Public Sub StartShowsTheSplashAndTheDefaultsWithTheirResults()
         Dim frmSpl As frmSplash = Application.OpenForms.OfType(Of frmSplash).Single()
@@ -39,8 +46,7 @@ Public Class FormTests
         Assert.Equal({"964", "800", "441", "241", "200", "49", "44", "36", "20", "132", "5"}, _
                      {frm.lblCCOut.Text, frm.lblCPOut.Text, frm.lblCFOut.Text, frm.lblGCOut.Text, frm.lblGPOut.Text, frm.lblGFOut.Text, _
                       frm.lblPCOut.Text, frm.lblPPOut.Text, frm.lblPFOut.Text, frm.lblDWMOut.Text, frm.lblMMDOut.Text})
-        Assert.Equal({"144", "155", "150", "166", "160", "184"}, _
-                     {frm.lblSmMinOut.Text, frm.lblSmMaxOut.Text, frm.lblMeMinOut.Text, frm.lblMeMaxOut.Text, frm.lblLaMinOut.Text, frm.lblLaMaxOut.Text})
+        Assert.Equal({"144", "155", "150", "166", "160", "184"}, strFrameWeights())
 
         ' The splash stays up for its 3 seconds after the load is done.
         Dim datUntil As Date = Date.Now.AddSeconds(3.5)
@@ -82,8 +88,7 @@ Public Class FormTests
         frm.radFemale.Checked = True
         Application.DoEvents()
         AssertResults("28.70", "1665", "2331", "1831")
-        Assert.Equal({"133", "149", "144", "163", "158", "180"}, _
-                     {frm.lblSmMinOut.Text, frm.lblSmMaxOut.Text, frm.lblMeMinOut.Text, frm.lblMeMaxOut.Text, frm.lblLaMinOut.Text, frm.lblLaMaxOut.Text})
+        Assert.Equal({"133", "149", "144", "163", "158", "180"}, strFrameWeights())
     End Sub
 
     <Fact>

@@ -31,23 +31,28 @@ Public Class RuleTests
         Assert.Equal(70.0F, sngFormatData(False, 70, UnitType.OutLength))
     End Sub
 
+    ''' <summary>
+    ''' BEE, TDEE and calorie target, then carb, protein and fat calories and grams.
+    ''' </summary>
+    Private Function intEnergyFigures(ByVal objSB As clsSB) As Integer()
+        Return {objSB.BEE, objSB.TotalDailyEnergyExp, objSB.DailyCalorieTgt, objSB.DailyCarbCalories, objSB.DailyProteinCalories, objSB.DailyFatCalories, _
+                objSB.DailyCarbGrams, objSB.DailyProteinGrams, objSB.DailyFatGrams}
+    End Function
+
     <Fact>
     Public Sub CalculatorFiguresForMaleAndFemale()
         Dim objSB As New clsSB
         objSB.StartUp()
         objSB.GetData()
         Assert.Equal(28.7F, objSB.BMI, 2)
-        Assert.Equal({1932, 2705, 2205, 964, 800, 441, 241, 200, 49, 5}, _
-                     {objSB.BEE, objSB.TotalDailyEnergyExp, objSB.DailyCalorieTgt, objSB.DailyCarbCalories, objSB.DailyProteinCalories, objSB.DailyFatCalories, _
-                      objSB.DailyCarbGrams, objSB.DailyProteinGrams, objSB.DailyFatGrams, objSB.MinimumMealsDaily})
+        Assert.Equal({1932, 2705, 2205, 964, 800, 441, 241, 200, 49}, intEnergyFigures(objSB))
+        Assert.Equal(5, objSB.MinimumMealsDaily)
         Assert.Equal(132.0F, objSB.DailyWaterMinimum, 3)
         Assert.Equal(7, objSB.ActivityLevels.Length)
 
         ' Setting Female recalculates at once.
         objSB.Female = True
-        Assert.Equal({1665, 2331, 1831, 665, 800, 366, 166, 200, 41}, _
-                     {objSB.BEE, objSB.TotalDailyEnergyExp, objSB.DailyCalorieTgt, objSB.DailyCarbCalories, objSB.DailyProteinCalories, objSB.DailyFatCalories, _
-                      objSB.DailyCarbGrams, objSB.DailyProteinGrams, objSB.DailyFatGrams})
+        Assert.Equal({1665, 2331, 1831, 665, 800, 366, 166, 200, 41}, intEnergyFigures(objSB))
         Assert.Equal({133.0F, 149.0F, 144.0F, 163.0F, 158.0F, 180.0F}, _
                      {objSB.SmallFrameMinWeight, objSB.SmallFrameMaxWeight, objSB.MediumFrameMinWeight, objSB.MediumFrameMaxWeight, objSB.LargeFrameMinWeight, objSB.LargeFrameMaxWeight})
     End Sub

@@ -78,7 +78,8 @@ Public Module modSBWSStub
         objDoc.Load(New MemoryStream(bytRequest))
         Dim objCall As XmlNode = objDoc.DocumentElement("Body", SOAP_NS).FirstChild
         Dim strFile As String
-        Select Case objCall.LocalName
+        Dim strMethod As String = objCall.LocalName
+        Select Case strMethod
             Case "NewArticles"
                 strFile = "articles.txt"
             Case "HelpTopics"
@@ -93,9 +94,9 @@ Public Module modSBWSStub
         End If
         Send(objStream, "200 OK", Encoding.UTF8.GetBytes( _
             "<?xml version=""1.0"" encoding=""utf-8""?><soap:Envelope xmlns:soap=""" & SOAP_NS & """><soap:Body>" & _
-            "<" & objCall.LocalName & "Response xmlns=""" & SBWS_NS & """><" & objCall.LocalName & "Result>" & _
+            "<" & strMethod & "Response xmlns=""" & SBWS_NS & """><" & strMethod & "Result>" & _
             System.Security.SecurityElement.Escape(strResult) & _
-            "</" & objCall.LocalName & "Result></" & objCall.LocalName & "Response></soap:Body></soap:Envelope>"))
+            "</" & strMethod & "Result></" & strMethod & "Response></soap:Body></soap:Envelope>"))
     End Sub
 
     ''' <summary>
