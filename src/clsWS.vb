@@ -115,6 +115,8 @@ Public Class clsWS
                     strLine = Split(strStaticData, strDelimiter)
                     intRows = CInt(strLine(0))
                     intCols = CInt(strLine(1))
+                    ' A new answer replaces the table, so a second fetch adds no repeated key.
+                    colHelpTopics.Clear()
                     ' Both header values are last indexes, not counts, because the loops are
                     ' inclusive. For example, "1;1;A;a;B;b" yields two topics.
                     For intR = 0 To intRows

@@ -93,7 +93,7 @@ Partial Public Class frmMain
             pnlMovePad.BackgroundImage = objMovePadBMP
 
             'Tighten up flickering on event procedures
-            Me.SetStyle(ControlStyles.DoubleBuffer, False)
+            Me.SetStyle(ControlStyles.DoubleBuffer, True)
 
             'Assign tool tips to replace default click in event procedures
             Me.SetToolTip(tltTWL, llbTWL, CLICK_HELP)
@@ -397,6 +397,9 @@ Partial Public Class frmMain
         Catch expError As Exception
             'An error has occurred.
             ErrorMessage(strThisProcedure, expError)
+            ' Only the update block can throw, so restore its cursor and unblock the next update.
+            Cursor.Current = objCC
+            blnUpdating = False
         End Try
     End Sub
 #End Region

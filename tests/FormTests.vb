@@ -78,6 +78,10 @@ Public Class FormTests
 
     <Fact>
     Public Sub ChoosingAnActivityLevelRecalculates()
+        ' With no level chosen the update fails; it must not block the updates after it.
+        frm.cboDAL.SelectedIndex = -1
+        Application.DoEvents()
+        Assert.Equal(Cursors.Default, Cursor.Current)
         frm.cboDAL.SelectedIndex = 4
         Application.DoEvents()
         AssertResults("28.70", "1932", "3091", "2591")
