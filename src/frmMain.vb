@@ -23,6 +23,10 @@ Partial Public Class frmMain
 
 #Region " Windows Form Designer generated code "
 
+#Region " Auto Generated Windows Form Designer Stuff "
+
+#End Region
+
     Public Sub New()
         ' The base Form must be constructed before InitializeComponent creates the controls. Any
         ' code that touches a control belongs after InitializeComponent.
