@@ -44,7 +44,7 @@ Public Class clsWS
     Private ReadOnly Sb_WS As String = strD("214D33446E7F7F3F35367C2B275E3D5E2C5B22553A7E33272F")
 
     Public Event OnMessage(ByVal strMessage As String)
-    Private objFA As SBWS.SBWS
+    Private objWebService As SBWS.SBWS
     ''' <summary>
     ''' Responses are split on this character, so topic names, paths and dates cannot contain it.
     ''' </summary>
@@ -81,12 +81,12 @@ Public Class clsWS
     Private datMaxDate As Date = MIN_DATE
 
     Public Sub New()
-        objFA = New SBWS.SBWS
+        objWebService = New SBWS.SBWS
         ' A redirect response is not followed.
-        objFA.AllowAutoRedirect = False
+        objWebService.AllowAutoRedirect = False
         ' The timeout is in milliseconds, so 10 seconds. A slower call throws and the fetch
         ' routine returns False.
-        objFA.Timeout = 10000
+        objWebService.Timeout = 10000
     End Sub
     Private Function blnSetHelpTopics() As Boolean
         Dim strData As String
@@ -105,13 +105,13 @@ Public Class clsWS
             ' The response is a 32-character hex hash followed by the data it covers. Any
             ' exception, such as a Nothing response, a short field list or a bad number, returns
             ' False.
-            strData = objFA.HelpTopics(lngGetKey(bytVersion))
+            strData = objWebService.HelpTopics(lngGetKey(bytVersion))
             If strData.Length > 0 Then
                 strHash = Mid(strData, 1, 32)
                 strStaticData = Mid(strData, 33)
                 ' The comparison is case-sensitive, so the service must send the hash in upper
                 ' case to match ByteArrayToString.
-                If strHash = bytGetHash(strStaticData) Then
+                If strHash = strGetHash(strStaticData) Then
                     strLine = Split(strStaticData, strDelimiter)
                     intRows = CInt(strLine(0))
                     intCols = CInt(strLine(1))
@@ -181,12 +181,12 @@ Public Class clsWS
         Try
             ' This uses the same response layout as blnSetHelpTopics, with a third column holding
             ' a date.
-            strData = objFA.NewArticles(lngGetKey(bytVersion))
+            strData = objWebService.NewArticles(lngGetKey(bytVersion))
             If strData.Length > 0 Then
                 strHash = Mid(strData, 1, 32)
                 strStaticData = Mid(strData, 33)
                 ' On a hash mismatch this falls through to the offline text below.
-                If strHash = bytGetHash(strStaticData) Then
+                If strHash = strGetHash(strStaticData) Then
                     strLine = Split(strStaticData, strDelimiter)
                     intRows = CInt(strLine(0))
                     intCols = CInt(strLine(1))
@@ -270,9 +270,9 @@ Public Class clsWS
     ''' <summary>
     ''' This returns Nothing if hashing fails, so the comparison with the received hash fails.
     ''' </summary>
-    Private Function bytGetHash(ByVal strIn As String) As String
+    Private Function strGetHash(ByVal strIn As String) As String
 
-        Const cstrProcName As String = "clsArticles.bytGetHash"
+        Const cstrProcName As String = "clsArticles.strGetHash"
 
         Try
             BeginProc(cstrProcName)
@@ -285,7 +285,7 @@ Public Class clsWS
             Dim bytOutput As Byte() = New System.Security.Cryptography.MD5CryptoServiceProvider().ComputeHash(bytInput)
 
             ' Convert result back to string to display it
-            bytGetHash = ByteArrayToString(bytOutput)
+            strGetHash = ByteArrayToString(bytOutput)
 
             EndProc(cstrProcName)
 

@@ -476,16 +476,16 @@ Partial Public Class frmMain
             Dim intX As Object
             Dim intY As Object
 
-            ' a stays True while SetDesktopLocation runs, so a MouseMove raised during the
+            ' blnMoving stays True while SetDesktopLocation runs, so a MouseMove raised during the
             ' relocation is ignored rather than moving the form again.
-            If a = True Then
+            If blnMoving = True Then
                 Exit Sub
             End If
 
             'Is the mouse down?
             If bMouseDown Then
 
-                a = True
+                blnMoving = True
 
                 ' The saved grab point cancels the panel's own offset. For example, with the form
                 ' at (100,100), grabbed at (20,5) and the mouse now at (30,8), the form moves to
@@ -498,7 +498,7 @@ Partial Public Class frmMain
                 ' CInt turns the Object results into the integers that SetDesktopLocation takes.
                 Me.SetDesktopLocation(CInt(intX), CInt(intY))
 
-                a = False
+                blnMoving = False
             End If
         Catch
         End Try

@@ -234,7 +234,7 @@ Partial Public Class frmMain
     ' activity cursor
     Private objCC As Cursor
     Private bMouseDown As Boolean
-    Private a As Boolean
+    Private blnMoving As Boolean
     Private pntMousePosition As Point
     'web
     Private startInfo As New System.Diagnostics.ProcessStartInfo("IExplore.exe")
