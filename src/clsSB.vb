@@ -417,9 +417,6 @@ Public Class clsSB
 
 			BeginProc(strMODULE)
 
-			Dim strTemp As String = ""
-			Dim intRecord As Integer = 0
-
 			' Nothing is calculated until StartUp has run. Until then every output keeps its last
 			' value, zero at first, and ActivityLevels stays Nothing.
 			If blnInit = True Then

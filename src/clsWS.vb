@@ -277,9 +277,8 @@ Public Class clsWS
         Try
             BeginProc(cstrProcName)
 
-            Dim strInput As String = strIn
             ' First convert the string to bytes
-            Dim bytInput As Byte() = System.Text.Encoding.ASCII.GetBytes(strInput)
+            Dim bytInput As Byte() = System.Text.Encoding.ASCII.GetBytes(strIn)
 
             ' Hash contents of this byte array
             Dim bytOutput As Byte() = New System.Security.Cryptography.MD5CryptoServiceProvider().ComputeHash(bytInput)

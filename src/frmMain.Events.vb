@@ -468,13 +468,12 @@ Partial Public Class frmMain
 
 #Region "pnlMovePad_MouseMove"
     Private Sub pnlMovePad_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlMovePad.MouseMove
-        Const strThisProcedure As String = "frmMain.pnlMovePad_MouseMove"
         Try
             ' This handler skips BeginProc and EndProc, and its errors are dropped without
             ' ErrorMessage.
             Cursor.Current = Cursors.Hand
-            Dim intX As Object
-            Dim intY As Object
+            Dim intX As Integer
+            Dim intY As Integer
 
             ' blnMoving stays True while SetDesktopLocation runs, so a MouseMove raised during the
             ' relocation is ignored rather than moving the form again.
@@ -495,8 +494,7 @@ Partial Public Class frmMain
                 intY = Me.Location.Y + e.Y - _
                        pntMousePosition.Y
 
-                ' CInt turns the Object results into the integers that SetDesktopLocation takes.
-                Me.SetDesktopLocation(CInt(intX), CInt(intY))
+                Me.SetDesktopLocation(intX, intY)
 
                 blnMoving = False
             End If
@@ -615,7 +613,6 @@ Partial Public Class frmMain
 #Region "pnlClose_MouseMove"
     Private Sub pnlClose_MouseMove(ByVal sender As Object, _
     ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlClose.MouseMove
-        Const strThisProcedure As String = "frmMain.pnlClose_MouseMove"
         Try
             ' Change the cursor
             Cursor.Current = Cursors.Hand
@@ -670,7 +667,6 @@ Partial Public Class frmMain
 
 #Region "pnlMinimize_MouseMove"
     Private Sub pnlMinimize_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlMinimize.MouseMove
-        Const strThisProcedure As String = "frmMain.pnlMinimize_MouseMove"
         Try
             ' Change the cursor
             Cursor.Current = Cursors.Hand
@@ -781,7 +777,6 @@ Partial Public Class frmMain
 #Region "pnlHelp_MouseMove"
     Private Sub pnlHelp_MouseMove(ByVal sender As Object, ByVal _
     e As System.Windows.Forms.MouseEventArgs) Handles pnlHelp.MouseMove
-        Const strThisProcedure As String = "frmMain.pnlHelp_MouseMove"
         Try
             'Change the cursor.
             Cursor.Current = Cursors.Hand

@@ -314,7 +314,6 @@ Partial Public Class frmMain
         ' Clearing the selection first makes picking the same article again raise
         ' SelectedIndexChanged. The -1 change itself is skipped by the index check there.
         cboHelpTopics.SelectedIndex = -1
-        cboHelpTopics.SelectedIndex = -1
 
     End Sub
 

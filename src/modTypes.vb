@@ -2,7 +2,7 @@ Option Explicit On
 
 Partial Module modTypes
 
-    Friend ReadOnly MIN_DATE
+    Friend ReadOnly MIN_DATE As Date
     Friend strVersion As String
     ''' <summary>
     ''' strD decodes with this key. Changing it changes what every string passed to strD decodes to.
