@@ -141,7 +141,7 @@ Partial Public Class frmMain
     ''' ToolTip's delays.
     ''' </summary>
     Private Sub SetToolTip(ByRef tltIn As ToolTip, ByRef objControl As Control, _
-                           Optional ByVal strTip As String = "Click for help")
+                           Optional ByVal strTip As String = CLICK_HELP)
         With tltIn
             .AutoPopDelay = 5000  ' display for 5 seconds
             .InitialDelay = 500   ' display after half second
