@@ -1,9 +1,6 @@
 Imports CALDATO.modTypes
-Imports CALDATO.modFormat
 Imports CALDATO.modUtil
 Imports CALDATO.modLog
-Imports CALDATO.modIO
-Imports CALDATO.modGlobals
 Imports System.Windows.Forms
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

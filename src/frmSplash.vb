@@ -1,8 +1,6 @@
 Option Strict On
 Option Explicit On 
 
-Imports SB.modLog
-
 ''' <summary>
 ''' The splash stays up until both the minimum-show timer has elapsed and SplashDown has been
 ''' called, in either order.

@@ -1,7 +1,5 @@
 Option Explicit On 
 
-Imports SB.modLog
-
 Module modApplInit
 
     Private frmM As New frmMain

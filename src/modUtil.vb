@@ -1,6 +1,5 @@
 Option Explicit On 
 
-Imports SB.modLog
 Imports System.IO
 
 Module modUtil
