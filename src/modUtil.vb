@@ -149,21 +149,18 @@ Module modUtil
 
             Dim intcount As Integer
             Dim intASCI As Integer
-            Dim strASCI As String
-            Dim strKASCI As String
+            Dim intKASCI As Integer
 
             strEncode = ""
 
             For intcount = 1 To Len(strData)
                 intASCI = Asc(Mid(strData, intcount, 1))
-                strASCI = intASCI.ToString
 
                 ' Character n of the data uses key character ((n - 1) Mod key length) + 1, so the
                 ' key wraps around.
-                intASCI = Asc(Mid(strKey, ((intcount - 1) Mod strKey.Length) + 1, 1))
-                strKASCI = intASCI.ToString
+                intKASCI = Asc(Mid(strKey, ((intcount - 1) Mod strKey.Length) + 1, 1))
 
-                strEncode &= Chr(CInt(strASCI) Xor CInt(strKASCI))
+                strEncode &= Chr(intASCI Xor intKASCI)
             Next
 
             ' The hex step turns XOR results such as control characters into printable pairs, two
@@ -187,8 +184,7 @@ Module modUtil
 
             Dim intcount As Integer
             Dim intASCI As Integer
-            Dim strASCI As String
-            Dim strKASCI As String
+            Dim intKASCI As Integer
 
             ' The hex must be undone before the XOR, in the reverse order of strEncode.
             strData = strConvertFromHex(strData)
@@ -197,12 +193,10 @@ Module modUtil
 
             For intcount = 1 To Len(strData)
                 intASCI = Asc(Mid(strData, intcount, 1))
-                strASCI = intASCI.ToString
 
-                intASCI = Asc(Mid(strKey, ((intcount - 1) Mod strKey.Length) + 1, 1))
-                strKASCI = intASCI.ToString
+                intKASCI = Asc(Mid(strKey, ((intcount - 1) Mod strKey.Length) + 1, 1))
 
-                strDecode &= Chr(CInt(strASCI) Xor CInt(strKASCI))
+                strDecode &= Chr(intASCI Xor intKASCI)
             Next
 
             EndProc(strProcName)
